@@ -1,6 +1,6 @@
 /*
  * Declares the managed view of the engine's COM classes: Info reports product and configuration
- * text, Functions creates named integer variables, and each variable can raise a Changed
+ * text, Functions creates named integer and string variables, and each variable can raise a Changed
  * notification. A subscriber goes through add_Changed, which looks up the variable's COM
  * connection point on first use, advises a new sink helper and keeps it in a list. When the engine
  * calls Changed on that sink, the helper invokes the stored delegate. remove_Changed unadvises the
@@ -21,19 +21,42 @@ namespace beWISE
 	/// COM class for an integer variable; ComSourceInterfaces names __var_INTEGER as its outgoing
 	/// interface, which is how the runtime exposes Changed as a .NET event on it.
 	/// </summary>
-	[ComImport, TypeLibType(2)]
+	[TypeLibType(2)]
 	[Guid("E10FC51C-E9C1-4176-89FF-031587636327")]
 	[ClassInterface(ClassInterfaceType.None)]
 	[ComSourceInterfaces("beWISE.__var_INTEGER\0\0")]
-	public class var_INTEGERClass : _var_INTEGER, var_INTEGER, __var_INTEGER_Event
+	public partial class var_INTEGERClass : _var_INTEGER, var_INTEGER, __var_INTEGER_Event
 	{
-		[DispId(1610809349), MethodImpl(MethodImplOptions.InternalCall)]
-		public virtual extern void FireChanged();
 	}
 	
 	[ComImport, TypeLibType(4304), Guid("75E60483-DB93-4AEA-A4DB-7C0FA954E40C")]
 	public interface _var_INTEGER
 	{
+		[DispId(0)]
+		int Value { [DispId(0), MethodImpl(MethodImplOptions.InternalCall)] get; [DispId(0), MethodImpl(MethodImplOptions.InternalCall)] set; }
+		
+		[DispId(1610809349), MethodImpl(MethodImplOptions.InternalCall)]
+		void FireChanged();
+	}
+	
+	/// <summary>
+	/// COM class for a string variable; it raises Changed through the same outgoing interface as
+	/// the integer variable.
+	/// </summary>
+	[TypeLibType(2)]
+	[Guid("5B2E8F4A-3C71-4D2E-9A1B-6F0C8D4E2A17")]
+	[ClassInterface(ClassInterfaceType.None)]
+	[ComSourceInterfaces("beWISE.__var_INTEGER\0\0")]
+	public partial class var_STRINGClass : _var_STRING, var_STRING, __var_INTEGER_Event
+	{
+	}
+	
+	[ComImport, TypeLibType(4304), Guid("9D4C1B7E-62A8-4F35-B0E9-2C7A5F3D8B61")]
+	public interface _var_STRING
+	{
+		[DispId(0)]
+		string Value { [DispId(0), MethodImpl(MethodImplOptions.InternalCall)][return: MarshalAs(UnmanagedType.BStr)] get; [DispId(0), MethodImpl(MethodImplOptions.InternalCall)][param: MarshalAs(UnmanagedType.BStr)] set; }
+		
 		[DispId(1610809349), MethodImpl(MethodImplOptions.InternalCall)]
 		void FireChanged();
 	}
@@ -55,6 +78,16 @@ namespace beWISE
 	/// </summary>
 	[ComVisible(false)]
 	public delegate void __var_INTEGER_ChangedEventHandler();
+	
+	/// <summary>
+	/// The event interface the runtime joins to __var_INTEGER: adding or removing a Changed
+	/// handler goes to the event provider.
+	/// </summary>
+	[ComEventInterface(typeof(__var_INTEGER), typeof(__var_INTEGER_EventProvider)), TypeLibType(16), ComVisible(false)]
+	public interface __var_INTEGER_Event
+	{
+		event __var_INTEGER_ChangedEventHandler Changed;
+	}
 	
 	internal sealed partial class __var_INTEGER_EventProvider : __var_INTEGER_Event, IDisposable
 	{
@@ -176,6 +209,33 @@ namespace beWISE
 		}
 	}
 	
+	internal sealed partial class __var_INTEGER_EventProvider
+	{
+		event __var_INTEGER_ChangedEventHandler __var_INTEGER_Event.Changed
+		{
+			add { this.add_Changed(value); }
+			remove { this.remove_Changed(value); }
+		}
+		/// <summary>
+		/// Unadvises every sink still in the list and forgets the connection point.
+		/// </summary>
+		public void Finalize()
+		{
+			lock (this)
+			{
+				if (this.m_ConnectionPoint != null)
+				{
+					foreach (__var_INTEGER_SinkHelper sinkHelper in this.m_aEventSinkHelpers)
+					{
+						this.m_ConnectionPoint.Unadvise(sinkHelper.m_dwCookie);
+					}
+					this.m_ConnectionPoint = null;
+					this.m_aEventSinkHelpers = null;
+				}
+			}
+		}
+	}
+	
 	/// <summary>
 	/// bwINTEGER takes the default 0, so the type codes are 0, 2 and 4.
 	/// </summary>
@@ -289,39 +349,21 @@ namespace beWISE
 		[return: MarshalAs(UnmanagedType.Interface)]
 		[DispId(1610809344)]
 		var_INTEGER New_var_INTEGER([In][MarshalAs(UnmanagedType.BStr)] string Name);
+		
+		[MethodImpl(MethodImplOptions.InternalCall)]
+		[return: MarshalAs(UnmanagedType.Interface)]
+		[DispId(1610809345)]
+		var_STRING New_var_STRING([In][MarshalAs(UnmanagedType.BStr)] string Name);
 	}
 	
 	[Guid("072997D1-171F-4223-889C-0309D32927CE"), ClassInterface(ClassInterfaceType.None), TypeLibType(11)]
-	[ComImport]
-	public class InfoClass : _Info, Info
+	public partial class InfoClass : _Info, Info
 	{
-		[DispId(1610809344), MethodImpl(MethodImplOptions.InternalCall)]
-		[return: MarshalAs(UnmanagedType.BStr)]
-		public virtual extern string beWISE_ProductName();
-		
-		[DispId(1610809345), MethodImpl(MethodImplOptions.InternalCall)]
-		public virtual extern int beWISE_ProductId();
-		
-		[MethodImpl(MethodImplOptions.InternalCall), DispId(1610809346)]
-		[return: MarshalAs(UnmanagedType.BStr)]
-		public virtual extern string beWISE_Version();
-		
-		[DispId(1610809347), MethodImpl(MethodImplOptions.InternalCall)]
-		[return: MarshalAs(UnmanagedType.BStr)]
-		public virtual extern string Core_Version();
-		
-		[MethodImpl(MethodImplOptions.InternalCall), DispId(1610809348)]
-		[return: MarshalAs(UnmanagedType.BStr)]
-		public virtual extern string Config([In][Out][MarshalAs(UnmanagedType.BStr)] ref string configName);
 	}
 	
 	[Guid("819718B0-1D88-4E66-B9C0-7C01843EF2D0"), ClassInterface(ClassInterfaceType.None), TypeLibType(11)]
-	[ComImport]
-	public class FunctionsClass : _Functions, Functions
+	public partial class FunctionsClass : _Functions, Functions
 	{
-		[DispId(1610809344), MethodImpl(MethodImplOptions.InternalCall)]
-		[return: MarshalAs(UnmanagedType.Interface)]
-		public virtual extern var_INTEGER New_var_INTEGER([In][MarshalAs(UnmanagedType.BStr)] string Name);
 	}
 	
 	/// <summary>
@@ -341,6 +383,11 @@ namespace beWISE
 	
 	[CoClass(typeof(var_INTEGERClass)), ComImport, Guid("E10FC51C-E9C1-4176-89FF-031587636327"), TypeLibType(2)]
 	public interface var_INTEGER : _var_INTEGER, __var_INTEGER_Event
+	{
+	}
+	
+	[CoClass(typeof(var_STRINGClass)), ComImport, Guid("5B2E8F4A-3C71-4D2E-9A1B-6F0C8D4E2A17"), TypeLibType(2)]
+	public interface var_STRING : _var_STRING, __var_INTEGER_Event
 	{
 	}
 	
