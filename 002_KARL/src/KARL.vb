@@ -22,7 +22,7 @@ Public Class KARL
 
     End Sub
 
-    Private Sub MyCounter_Changed()
+    Private Sub MyCounter_Changed() Handles MyCounter.Changed
 
         ' The "#####0" format always shows at least one digit and no group separators, so 0 shows
         ' as "0" and 1234 as "1234".
@@ -56,7 +56,7 @@ Public Class KARL
 
     End Sub
 
-    Private Sub TellHans_Changed()
+    Private Sub TellHans_Changed() Handles TellHans.Changed
 
         ' An empty value counts as stopped. "Start", "Faster", "Slower" or any other text enables
         ' both speed buttons.
