@@ -33,7 +33,13 @@ namespace beWISE
 	public interface _var_INTEGER
 	{
 		[DispId(0)]
-		int Value { [DispId(0), MethodImpl(MethodImplOptions.InternalCall)] get; [DispId(0), MethodImpl(MethodImplOptions.InternalCall)] set; }
+		int Value
+		{
+			[DispId(0), MethodImpl(MethodImplOptions.InternalCall)]
+			get;
+			[DispId(0), MethodImpl(MethodImplOptions.InternalCall)]
+			set;
+		}
 		
 		[DispId(1610809349), MethodImpl(MethodImplOptions.InternalCall)]
 		void FireChanged();
@@ -55,7 +61,15 @@ namespace beWISE
 	public interface _var_STRING
 	{
 		[DispId(0)]
-		string Value { [DispId(0), MethodImpl(MethodImplOptions.InternalCall)][return: MarshalAs(UnmanagedType.BStr)] get; [DispId(0), MethodImpl(MethodImplOptions.InternalCall)][param: MarshalAs(UnmanagedType.BStr)] set; }
+		string Value
+		{
+			[DispId(0), MethodImpl(MethodImplOptions.InternalCall)]
+			[return: MarshalAs(UnmanagedType.BStr)]
+			get;
+			[DispId(0), MethodImpl(MethodImplOptions.InternalCall)]
+			[param: MarshalAs(UnmanagedType.BStr)]
+			set;
+		}
 		
 		[DispId(1610809349), MethodImpl(MethodImplOptions.InternalCall)]
 		void FireChanged();
