@@ -93,8 +93,9 @@ namespace beWISE
 		
 		internal SharedVariable(string name, string defaultText)
 		{
-			Directory.CreateDirectory(Folder());
-			this.path = Path.Combine(Folder(), name);
+			string folder = Folder();
+			Directory.CreateDirectory(folder);
+			this.path = Path.Combine(folder, name);
 			this.defaultText = defaultText;
 			this.seen = this.Read();
 			this.eventProvider = new __var_INTEGER_EventProvider(this);
