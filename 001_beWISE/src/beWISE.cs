@@ -120,20 +120,13 @@ namespace beWISE
 		/// </summary>
 		private IConnectionPoint m_ConnectionPoint;
 		/// <summary>
-		/// Builds the interface id from the byte array, asks the container for the matching
-		/// connection point and starts an empty sink list. Runs only from add_Changed, under its
-		/// lock.
+		/// Asks the container for the connection point of __var_INTEGER's interface id and starts
+		/// an empty sink list. Runs only from add_Changed, under its lock.
 		/// </summary>
 		private void Init()
 		{
-			IConnectionPoint tmp;
-			Guid riid = new Guid(new byte[]
-			{
-				104, 157, 208, 220, 140, 119, 28, 67, 
-				132, 172, 238, 249, 247, 19, 65, 19
-			});
-			m_ConnectionPointContainer.FindConnectionPoint(ref riid, out tmp);
-			this.m_ConnectionPoint = tmp;
+			Guid riid = typeof(__var_INTEGER).GUID;
+			m_ConnectionPointContainer.FindConnectionPoint(ref riid, out this.m_ConnectionPoint);
 			this.m_aEventSinkHelpers = new ArrayList();
 		}
 		/// <summary>
