@@ -136,23 +136,20 @@ namespace beWISE
 		/// </summary>
 		public void add_Changed(__var_INTEGER_ChangedEventHandler changedDelegate)
 		{
-			checked
+			// Locking serialises adds and removes, so Init runs once and the list and
+			// connection point always change together.
+			lock (this)
 			{
-				// Locking serialises adds and removes, so Init runs once and the list and
-				// connection point always change together.
-				lock (this)
+				if (this.m_ConnectionPoint == null)
 				{
-					if (this.m_ConnectionPoint == null)
-					{
-						this.Init();
-					}
-					__var_INTEGER_SinkHelper __var_INTEGER_SinkHelper = new __var_INTEGER_SinkHelper();
-					int dwCookie;
-					this.m_ConnectionPoint.Advise(__var_INTEGER_SinkHelper, out dwCookie);
-					__var_INTEGER_SinkHelper.m_dwCookie = dwCookie;
-					__var_INTEGER_SinkHelper.m_ChangedDelegate = changedDelegate;
-					this.m_aEventSinkHelpers.Add(__var_INTEGER_SinkHelper);
+					this.Init();
 				}
+				__var_INTEGER_SinkHelper sinkHelper = new __var_INTEGER_SinkHelper();
+				int dwCookie;
+				this.m_ConnectionPoint.Advise(sinkHelper, out dwCookie);
+				sinkHelper.m_dwCookie = dwCookie;
+				sinkHelper.m_ChangedDelegate = changedDelegate;
+				this.m_aEventSinkHelpers.Add(sinkHelper);
 			}
 		}
 		/// <summary>
@@ -161,42 +158,38 @@ namespace beWISE
 		/// </summary>
 		public void remove_Changed(__var_INTEGER_ChangedEventHandler changedDelegate)
 		{
-			checked
+			lock (this)
 			{
-				lock (this)
+				if (this.m_aEventSinkHelpers != null)
 				{
-					if (this.m_aEventSinkHelpers != null)
+					int count = this.m_aEventSinkHelpers.Count;
+					int num = 0;
+					if (0 < count)
 					{
-						int count = this.m_aEventSinkHelpers.Count;
-						int num = 0;
-						if (0 < count)
+						do
 						{
-							do
+							__var_INTEGER_SinkHelper sinkHelper = (__var_INTEGER_SinkHelper)this.m_aEventSinkHelpers[num];
+							if (sinkHelper.m_ChangedDelegate != null && sinkHelper.m_ChangedDelegate.Equals(changedDelegate))
 							{
-								__var_INTEGER_SinkHelper __var_INTEGER_SinkHelper = (__var_INTEGER_SinkHelper)this.m_aEventSinkHelpers[num];
-								if (__var_INTEGER_SinkHelper.m_ChangedDelegate != null && __var_INTEGER_SinkHelper.m_ChangedDelegate.Equals(changedDelegate))
+								this.m_aEventSinkHelpers.RemoveAt(num);
+								this.m_ConnectionPoint.Unadvise(sinkHelper.m_dwCookie);
+								// count was read before RemoveAt, so a count of 1 means the
+								// list is now empty: the connection point is released and both
+								// fields are nulled, and the next add_Changed runs Init again.
+								if (count <= 1)
 								{
-									this.m_aEventSinkHelpers.RemoveAt(num);
-									this.m_ConnectionPoint.Unadvise(__var_INTEGER_SinkHelper.m_dwCookie);
-									// count was read before RemoveAt, so a count of 1 means the
-									// list is now empty: the connection point is released and both
-									// fields are nulled, and the next add_Changed runs Init again.
-									if (count <= 1)
-									{
-										Marshal.ReleaseComObject(this.m_ConnectionPoint);
-										this.m_ConnectionPoint = null;
-										this.m_aEventSinkHelpers = null;
-										break;
-									}
-									break;
+									Marshal.ReleaseComObject(this.m_ConnectionPoint);
+									this.m_ConnectionPoint = null;
+									this.m_aEventSinkHelpers = null;
 								}
-								else
-								{
-									num++;
-								}
+								break;
 							}
-							while (num < count);
+							else
+							{
+								num++;
+							}
 						}
+						while (num < count);
 					}
 				}
 			}
@@ -415,7 +408,6 @@ namespace beWISE
 			if (this.m_ChangedDelegate != null)
 			{
 				this.m_ChangedDelegate();
-				return;
 			}
 		}
 		/// <summary>
