@@ -10,7 +10,7 @@ Public Class KARL
 
     Private WithEvents TellHans As var_STRING
 
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub KARL_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         PopulateToolStrip()
         MyCounter = Create.New_var_INTEGER("EdelweissFound")
